@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The forms of these tests share one display, so the tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -1,5 +1,3 @@
-Imports System.Globalization
-
 ''' <summary>
 ''' The jobs of the main window, each through its link as a user would click it.
 ''' </summary>
