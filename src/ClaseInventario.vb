@@ -80,7 +80,7 @@ Public Class ClaseInventario
         'Sonido
         For Each objMgmt In ObjSonido.Get()
             ' With several devices, only the last one enumerated is kept; the same holds for
-            ' video, network and processor.
+            ' video and processor.
             M_Sonido = objMgmt("Name").ToString()
         Next
 
@@ -111,7 +111,7 @@ Public Class ClaseInventario
         'Red
         For Each objMgmt In ObjRed.Get()
             If Not objMgmt("Name").ToString = "" Then
-                M_Red = objMgmt("Name").ToString & " MAC Address " & objMgmt("MACAddress").ToString & Chr(13) & Chr(10)
+                M_Red = M_Red & objMgmt("Name").ToString & " MAC Address " & objMgmt("MACAddress").ToString & Chr(13) & Chr(10)
             End If
         Next
 
@@ -129,9 +129,9 @@ Public Class ClaseInventario
                 m_strManufacturer = objMgmt("manufacturer").ToString()
                 m_StrModel = objMgmt("model").ToString()
                 m_strSystemType = objMgmt("systemtype").ToString()
-                ' Bytes are divided by 1024 and then by 1000, e.g. 8589934592 gives "8.388,6" or
-                ' "8,388.6" Mbytes, depending on the culture's separators.
-                m_strMemoriaRAM = FormatNumber((objMgmt("totalphysicalmemory").ToString() / 1024) / 1000, 1) & " Mbytes"
+                ' Bytes are divided by 1024 twice, e.g. 8589934592 gives "8.192,0" or
+                ' "8,192.0" Mbytes, depending on the culture's separators.
+                m_strMemoriaRAM = FormatNumber((objMgmt("totalphysicalmemory").ToString() / 1024) / 1024, 1) & " Mbytes"
                 ' Roles 0-1 are workstations and 2-5 are servers or domain controllers; any other
                 ' value leaves m_Dominio unchanged.
                 Select Case objMgmt("DomainRole").ToString()

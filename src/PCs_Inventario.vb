@@ -181,8 +181,8 @@ Public Class PCs_Inventario
   End Sub
 
   Private Sub LnkGuardar_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkGuardar.LinkClicked
-    ' Any failure below, such as a path that cannot be written, moves on to the next statement and
-    ' no message is shown.
+    ' Any failure below, such as a path that cannot be written, moves on to the next statement; a
+    ' failure while writing the file is shown once the writer is closed.
     On Error Resume Next
     'Comprueba si tiene datos.
     If TxtInfo.Text = Nothing Then
@@ -215,6 +215,7 @@ Public Class PCs_Inventario
 
       ' Close flushes the buffered text; without it the file could be left empty.
       sw.Close()
+      If Err.Number <> 0 Then MsgBox("No se ha podido guardar el fichero.", MsgBoxStyle.Critical, "Atencion")
     End If
 
   End Sub

@@ -11,10 +11,11 @@ Public Class ClaseInventarioTests
             "<Win32_DiskDrive><DeviceID>\\.\PHYSICALDRIVE12</DeviceID><Model>WD15EARS</Model><Size>1500301910016</Size></Win32_DiskDrive>" &
             "<Win32_NetworkAdapter><Name>Intel PRO/1000</Name><MACAddress>00:1E:0B:4A:7C:21</MACAddress></Win32_NetworkAdapter>" &
             "<Win32_NetworkAdapter><Name>RAS Async Adapter</Name></Win32_NetworkAdapter>" &
-            "<Win32_NetworkAdapter><Name>WAN miniport (IP)</Name><MACAddress>50:50:54:50:30:30</MACAddress></Win32_NetworkAdapter>")
+            "<Win32_NetworkAdapter><Name>WAN miniport (IP)</Name><MACAddress>50:50:54:50:30:30</MACAddress></Win32_NetworkAdapter>" &
+            "<Win32_NetworkAdapter><Name>WiFi 5100</Name><MACAddress>00:21:5C:6D:8E:3F</MACAddress></Win32_NetworkAdapter>")
         Dim Inventario As New ClaseInventario
         Assert.Equal("Disco Duro 0 Modelo ST500DM002 de 500 Gb " & vbCrLf & "Disco Duro 12 Modelo WD15EARS de 1500 Gb " & vbCrLf, Inventario.MiHD)
-        Assert.Equal("Intel PRO/1000 MAC Address 00:1E:0B:4A:7C:21" & vbCrLf, Inventario.MiRed)
+        Assert.Equal("Intel PRO/1000 MAC Address 00:1E:0B:4A:7C:21" & vbCrLf & "WiFi 5100 MAC Address 00:21:5C:6D:8E:3F" & vbCrLf, Inventario.MiRed)
     End Sub
 
     <Theory>

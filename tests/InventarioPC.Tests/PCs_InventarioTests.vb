@@ -7,7 +7,7 @@ Public Class PCs_InventarioTests
 
     Private Const UnPC As String =
         "<Win32_OperatingSystem><Caption>Windows 7</Caption><CSDVersion>SP1</CSDVersion><CSName>PC1</CSName><InstallDate>20110203040500.000000+060</InstallDate></Win32_OperatingSystem>" &
-        "<Win32_ComputerSystem><Manufacturer>Dell</Manufacturer><Model>Optiplex</Model><TotalPhysicalMemory>512000000</TotalPhysicalMemory><DomainRole>1</DomainRole><UserName>ana</UserName></Win32_ComputerSystem>" &
+        "<Win32_ComputerSystem><Manufacturer>Dell</Manufacturer><Model>Optiplex</Model><TotalPhysicalMemory>536870912</TotalPhysicalMemory><DomainRole>1</DomainRole><UserName>ana</UserName></Win32_ComputerSystem>" &
         "<Win32_Processor><Name>Atom</Name><MaxClockSpeed>1600</MaxClockSpeed></Win32_Processor>" &
         "<CIM_VideoController><Name>VGA</Name></CIM_VideoController>" &
         "<Win32_DiskDrive><DeviceID>\\.\PHYSICALDRIVE0</DeviceID><Model>HD1</Model><Size>80000000000</Size></Win32_DiskDrive>" &
@@ -23,7 +23,7 @@ Public Class PCs_InventarioTests
         "Fecha Instalacion : 02/03/2011 Hora 04:05" & vbCrLf &
         "Placa Base : Dell Optiplex" & vbCrLf &
         "MicroProcesador : Atom 1600 MHZ" & vbCrLf &
-        "Memoria RAM : 500.0 Mbytes" & vbCrLf &
+        "Memoria RAM : 512.0 Mbytes" & vbCrLf &
         "Tarjeta Grafica : VGA" & vbCrLf &
         "Sistema Operativo : Windows 7 SP1" & vbCrLf &
         "Disco Duro : Disco Duro 0 Modelo HD1 de 80 Gb " & vbCrLf &
