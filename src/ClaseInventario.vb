@@ -69,12 +69,12 @@ Public Class ClaseInventario
         For Each objMgmt In ObjSoft.Get()
             ' Each program name ends with CRLF, while each printer below starts with CRLF plus
             ' indentation, so the printer text begins with a line break.
-            M_Programas = M_Programas & objMgmt("Name").ToString & Chr(13) & Chr(10)
+            M_Programas = M_Programas & objMgmt("Name").ToString & vbCrLf
         Next
 
         'Impresoras
         For Each objMgmt In ObjPrinter.Get()
-            M_Print = M_Print & Chr(13) & Chr(10) & "         " & objMgmt("Name").ToString
+            M_Print = M_Print & vbCrLf & "         " & objMgmt("Name").ToString
         Next
 
         'Sonido
@@ -111,7 +111,7 @@ Public Class ClaseInventario
         'Red
         For Each objMgmt In ObjRed.Get()
             If Not objMgmt("Name").ToString = "" Then
-                M_Red = M_Red & objMgmt("Name").ToString & " MAC Address " & objMgmt("MACAddress").ToString & Chr(13) & Chr(10)
+                M_Red = M_Red & objMgmt("Name").ToString & " MAC Address " & objMgmt("MACAddress").ToString & vbCrLf
             End If
         Next
 
@@ -145,7 +145,7 @@ Public Class ClaseInventario
 
 
         For Each objMgmt In objCD.Get()
-                M_CDoDVD = M_CDoDVD & "Unidad :" & objMgmt("Drive").ToString() & " " & objMgmt("MediaType").ToString() & " Modelo " & objMgmt("Name").ToString() & Chr(13) & Chr(10)
+                M_CDoDVD = M_CDoDVD & "Unidad :" & objMgmt("Drive").ToString() & " " & objMgmt("MediaType").ToString() & " Modelo " & objMgmt("Name").ToString() & vbCrLf
         Next
 
     End Sub
